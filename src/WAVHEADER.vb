@@ -12,11 +12,11 @@ Public Structure WAVHEADER
     Public chnum As Short            ' 0x0001;   
     Public smprate As Integer        ' smprate;   
     ''' <summary>
-    ''' datrate is smprate times blksize: 8-bit mono at 1000 Hz gives 1000.
+    ''' datrate is smprate times blksize: 16-bit mono at 1000 Hz gives 2000.
     ''' </summary>
     Public datrate As Integer        ' smprate;   
-    Public blksize As Short          ' 0x0001;   
-    Public bitsmp As Short           ' 0x0008;   
+    Public blksize As Short          ' 0x0002;   
+    Public bitsmp As Short           ' 0x0010;   
     Public datachunk As Byte()       ' = new byte[]{'d', 'a', 't', 'a'};   
     Public datsize As Integer        ' datsize;   
 End Structure

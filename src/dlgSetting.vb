@@ -122,6 +122,7 @@ Public Class dlgSetting
         SetFormCtrlArray()
 
         tStr = "ID" & mChNo.ToString & "サンプリング設定"
+        Me.Text = tStr
 
         ' 設定データを表示する
         DispSettingData()

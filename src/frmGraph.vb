@@ -710,12 +710,12 @@ Public Class frmGraph
             Dim tStrip As ToolStrip
             tStrip = TryCast(objPreview.Controls("toolStrip1"), ToolStrip)
 
-            If Not tStrip Is Nothing Then
+            ' PaperSize is in hundredths of an inch, so * 0.254 gives millimetres: 827 gives
+            ' about 210. Width and height are swapped because the page is set to landscape.
+            mPrPaperH = objDoc.DefaultPageSettings.PaperSize.Width * 0.254
+            mPrPaperW = objDoc.DefaultPageSettings.PaperSize.Height * 0.254
 
-                ' PaperSize is in hundredths of an inch, so * 0.254 gives millimetres: 827 gives
-                ' about 210. Width and height are swapped because the page is set to landscape.
-                mPrPaperH = objDoc.DefaultPageSettings.PaperSize.Width * 0.254
-                mPrPaperW = objDoc.DefaultPageSettings.PaperSize.Height * 0.254
+            If Not tStrip Is Nothing Then
 
                 '画像を取得
                 Dim image1 As Image = tStrip.Items.Item(0).Image
@@ -790,6 +790,7 @@ Public Class frmGraph
             ' The bitmap passes through the clipboard, replacing whatever the user had copied.
             Clipboard.SetDataObject(cbmp) '画像を取りたい
             objImage = Clipboard.GetImage()
+            If objImage Is Nothing Then objImage = New Bitmap(cbmp)
 
         End Using
 

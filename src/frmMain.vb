@@ -848,7 +848,7 @@ Public Class frmMain
                     ReDim .datachunk(3)
 
                     GetAscArray("RIFF", .riff)
-                    .fSize = Len(header) + sampnum - 8
+                    .fSize = 36 + sampnum * 2
 
                     GetAscArray("WAVE", .wave)
                     GetAscArray("fmt ", .fmt)
