@@ -249,7 +249,7 @@ Public Class dlgSetting
     Private Function CheckTrgLevelValue() As Boolean
         Dim dcf As Single
         Dim trglevel As Single
-        Dim trgHex As Short
+        Dim trgHex As Integer
         Dim retBool As Boolean = False
         Dim uType As Byte
 

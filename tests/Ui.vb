@@ -15,11 +15,12 @@ Friend Module Ui
     Public Function Answering(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK,
                               Optional ByVal onDialog As Action(Of Form) = Nothing) As List(Of String)
         Dim shown As New List(Of String)
+        Dim handled As New HashSet(Of Form)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    If Not f.Modal OrElse f.DialogResult <> DialogResult.None Then Continue For
+                    If Not f.Modal OrElse Not handled.Add(f) Then Continue For
                     If f.GetType().Name = "MessageBoxForm" Then
                         shown.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                         f.DialogResult = answer
