@@ -161,6 +161,7 @@ Public Class frmGraph
             mXMax = grnum
             mXInitMin = mXMin
             mXInitMax = mXMax
+            mScrollNum = (mXMax - mXMin + 1) \ 2
 
             GetDataMaxmin(minV, maxV, mReadDatbuf)
             mYInitMin = minV
