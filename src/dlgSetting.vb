@@ -260,7 +260,7 @@ Public Class dlgSetting
             trglevel = CSng(txtTrglevel.Text)
             If uType = 0 Then
                 ' 単位が"電圧"なら,変換は電圧範囲(pm 5.12[v])のみ
-                trgHex = trglevel * 6400
+                trgHex = CInt(trglevel * 6400) * GetRangeValue()
                 retBool = True
             Else
                 ' 単位が"電圧"以外なら
@@ -269,7 +269,7 @@ Public Class dlgSetting
                     dcf = CSng(txtDcf.Text)
                     ' Other units are scaled to volts first: level × dcf / 1000, then × 6400. For
                     ' example, a level of 2 with dcf 100 gives 0.2 V, which becomes 1280 counts.
-                    trgHex = (trglevel * dcf / 1000) * 6400
+                    trgHex = CInt((trglevel * dcf / 1000) * 6400) * GetRangeValue()
                     retBool = True
                 Catch ex As Exception
                     DispErrorMessage("データ変換率の入力値がエラーです")

@@ -241,8 +241,8 @@ Public Class frmMain
             devValue = CInt(gCHSampling(chno).setting.trglevel * gCHSampling(chno).setting.dcf / 1000 * 6400)
         End If
 
-        ' The scaled level must fit in a Short. For example, 0.5 at rangeflg 2 gives 320000, which
-        ' raises OverflowException. A rangeflg outside 0-2 leaves valrate at 0, so the device
+        ' dlgSetting keeps the scaled level within a Short: it refuses, for example, 0.5 at
+        ' rangeflg 2, which gives 320000. A rangeflg outside 0-2 leaves valrate at 0, so the device
         ' level becomes 0.
         devValue = devValue * valrate
         Return devValue

@@ -35,14 +35,14 @@ Public Class SettingTests
         mDlg.txtDataNum.Text = "20000"
         mDlg.txtPretrg.Text = "100"
         mDlg.cmbTrgtype.SelectedIndex = 0
-        mDlg.txtTrglevel.Text = "2"
+        mDlg.txtTrglevel.Text = "0.2"
 
         mDlg.OK_Button.PerformClick()
         Assert.Equal(DialogResult.OK, mDlg.DialogResult)
         Dim result As CHSETTING
         mDlg.GetChannelData(result)
         Assert.Equal(New CHSETTING With {.unitflg = 1, .dcf = 100, .ClockM = 48, .ClockN = 2, .rangeflg = 2, .hpfflg = 1,
-                                         .TotalLen = 20000, .pretrg = 100, .trgtype = 0, .trglevel = 2}, result)
+                                         .TotalLen = 20000, .pretrg = 100, .trgtype = 0, .trglevel = 0.2}, result)
     End Sub
 
     ' Sets one box, presses OK and puts the box back; returns the messages shown.
@@ -65,6 +65,9 @@ Public Class SettingTests
         Assert.Equal({"プレトリガ長の入力値がエラーです"}, RefusedWith(mDlg.txtPretrg, "x"))
         Assert.Equal({"トリガレベルの入力値が範囲を超えています"}, RefusedWith(mDlg.txtTrglevel, "5.12"))
         Assert.Equal({"トリガレベル値がエラーです"}, RefusedWith(mDlg.txtTrglevel, "x"))
+        ' The range scales the level as the unit gets it: 1 V at ×10 is 64000 counts.
+        mDlg.optRange1.Checked = True
+        Assert.Equal({"トリガレベルの入力値が範囲を超えています"}, RefusedWith(mDlg.txtTrglevel, "1"))
 
         ' In G the level is scaled by the conversion rate: 60 G at 100 mV/G is 6 V.
         mDlg.optDDType1.Checked = True
