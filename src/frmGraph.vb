@@ -152,7 +152,7 @@ Public Class frmGraph
         End If
         If datnum > 0 Then
             mXMin = 1
-            mXMax = mReadDatbuf.Count
+            mXMax = datnum
             mDatnum = mReadDatbuf.Count
 
             grnum = GetChartDataBuff(mXMin, mXMax)

@@ -89,12 +89,14 @@ Public Class GraphTests
     <Fact>
     Public Sub LongFileScrollsFromItsFirstView()
         Dim longFile As String = Path.Combine(mDir, "long_ID0.tu4")
-        WriteFile(longFile, Setting10kHz(200000), Sine(200000))
+        WriteFile(longFile, Setting10kHz(200000), Enumerable.Range(0, 200000).Select(Function(i) CShort(i \ 10)))
         Using g As New frmGraph
             g.SetFilename(longFile)
             g.Show()
-            ' The first view holds the first 100000 samples; → moves it by half.
+            ' The first view holds the first 100000 samples, drawn from them alone: it ends at
+            ' sample 100000 (9999), not at the file's last (19999); → moves it by half.
             Assert.Equal({"1", "100000"}, {g.txtXMin.Text, g.txtXMax.Text})
+            Assert.Equal(9999 / 6400, g.Chart1.Series(0).Points.Last().YValues(0), 6)
             Assert.True(g.btnGrRight.Enabled)
             g.btnGrRight.PerformClick()
             Assert.Equal({"50000", "150000"}, {g.txtXMin.Text, g.txtXMax.Text})
