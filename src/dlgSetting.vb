@@ -249,7 +249,7 @@ Public Class dlgSetting
     Private Function CheckTrgLevelValue() As Boolean
         Dim dcf As Single
         Dim trglevel As Single
-        Dim trgHex As Integer
+        Dim trgHex As Long
         Dim retBool As Boolean = False
         Dim uType As Byte
 
@@ -260,7 +260,7 @@ Public Class dlgSetting
             trglevel = CSng(txtTrglevel.Text)
             If uType = 0 Then
                 ' 単位が"電圧"なら,変換は電圧範囲(pm 5.12[v])のみ
-                trgHex = CInt(trglevel * 6400) * GetRangeValue()
+                trgHex = CLng(trglevel * 6400) * GetRangeValue()
                 retBool = True
             Else
                 ' 単位が"電圧"以外なら
@@ -269,7 +269,7 @@ Public Class dlgSetting
                     dcf = CSng(txtDcf.Text)
                     ' Other units are scaled to volts first: level × dcf / 1000, then × 6400. For
                     ' example, a level of 2 with dcf 100 gives 0.2 V, which becomes 1280 counts.
-                    trgHex = CInt((trglevel * dcf / 1000) * 6400) * GetRangeValue()
+                    trgHex = CLng((trglevel * dcf / 1000) * 6400) * GetRangeValue()
                     retBool = True
                 Catch ex As Exception
                     DispErrorMessage("データ変換率の入力値がエラーです")
@@ -362,7 +362,8 @@ Public Class dlgSetting
 
     Private Sub GetResultSetting()
         mSetting.unitflg = GetDDTypeflg()
-        mSetting.dcf = CSng(txtDcf.Text)    '(0.000)
+        ' 電圧 needs no conversion factor: the disabled box is not read, and the stored one stays.
+        If mSetting.unitflg > 0 Then mSetting.dcf = CSng(txtDcf.Text)    '(0.000)
         mSetting.ClockM = CInt(txtClkM.Text)      '(1)
         mSetting.ClockN = CShort(cmbClkN.Text)      '(5)
         mSetting.rangeflg = GetRangeflg()

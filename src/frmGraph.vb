@@ -252,7 +252,7 @@ Public Class frmGraph
         End If
 
         '分割数
-        n = orgnum \ divnum
+        n = (orgnum + divnum - 1) \ divnum
         divbuf = New ArrayList
         k = 0
         calbuf.Clear()
@@ -633,8 +633,13 @@ Public Class frmGraph
         Dim maxN As Integer
         Dim datN As Integer
 
-        minN = CInt(txtXMin.Text)
-        maxN = CInt(txtXMax.Text)
+        Try
+            minN = CInt(txtXMin.Text)
+            maxN = CInt(txtXMax.Text)
+        Catch ex As Exception
+            DispErrorMessage("入力に誤りがあります")
+            Exit Sub
+        End Try
         datN = mGrDatanum \ 2
 
         If flg = True Then
@@ -649,6 +654,7 @@ Public Class frmGraph
                 ' min is placed 2 * mScrollNum before max, so the window holds 2 * mScrollNum + 1
                 ' samples.
                 minN = maxN - mScrollNum * 2
+                If minN < 1 Then minN = 1
                 retF = True
             End If
         Else 'マイナス
@@ -661,6 +667,7 @@ Public Class frmGraph
                 Else
                     minN = minN - mScrollNum '終端データ同様の算出
                     maxN = minN + mScrollNum * 2
+                    If maxN > mReadDatbuf.Count Then maxN = mReadDatbuf.Count
                 End If
                 retF = True
             End If
@@ -792,6 +799,7 @@ Public Class frmGraph
             Clipboard.SetDataObject(cbmp) '画像を取りたい
             objImage = Clipboard.GetImage()
             If objImage Is Nothing Then objImage = New Bitmap(cbmp)
+            cbmp.Dispose()
 
         End Using
 
@@ -824,6 +832,7 @@ Public Class frmGraph
         smult = GetMultGrsize()
         PrintSetGraphImage(grImage, smult)
         PrintMeasGraph(e)
+        grImage.Dispose()
 
     End Sub
     'OK

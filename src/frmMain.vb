@@ -805,6 +805,10 @@ Public Class frmMain
 
             Catch ex As Exception
                 'エラー発生のためファイル変換失敗
+                Try
+                    FileClose()
+                Catch
+                End Try
             End Try
         End If
 

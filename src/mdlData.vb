@@ -317,6 +317,7 @@ Module mdlData
         ' effect. bw stays Nothing until WriteCHFileOpen creates it.
         gCHSampling(chno).bw.Close()
         gCHSampling(chno).fsW.Close()
+        Return True
 
     End Function
 

@@ -107,10 +107,12 @@ Module mdlPrint
                 ' 用紙の縦横の大きさを変数にセット
                 If objDoc.DefaultPageSettings.Landscape = False Then
                     ' PaperSize is in hundredths of an inch, so ×0.254 gives mm, e.g. 827 becomes
-                    ' about 210.1. Only portrait pages update these sizes, and a landscape page
-                    ' keeps the previous values.
+                    ' about 210.1. A landscape page swaps width and height.
                     mPrPaperH = CSng(objDoc.DefaultPageSettings.PaperSize.Height * 0.254)
                     mPrPaperW = CSng(objDoc.DefaultPageSettings.PaperSize.Width * 0.254)
+                Else
+                    mPrPaperH = CSng(objDoc.DefaultPageSettings.PaperSize.Width * 0.254)
+                    mPrPaperW = CSng(objDoc.DefaultPageSettings.PaperSize.Height * 0.254)
                 End If
                 ' プリント実行
                 objDoc.Print()
@@ -295,6 +297,7 @@ Module mdlPrint
         brs = New System.Drawing.SolidBrush(System.Drawing.Color.Black)
         ' The maximum level label is drawn over the graph's top-left corner, 1 mm inside.
         mGr.DrawString(CStr(prDatainfo.Item(11)), gPrFontChart, brs, halfwidth + 1, yO + 1)
+        brs.Dispose()
 
     End Sub
 

@@ -84,6 +84,18 @@ Public Class GraphTests
         SetX("300", "1299")
         mGraph.btnGrLeft.PerformClick()                      ' clamped at sample 1
         Assert.Equal({"1", "1000"}, {mGraph.txtXMin.Text, mGraph.txtXMax.Text})
+
+        ' Values typed without 更新 are scrolled from, and kept within the file.
+        mGraph.txtXMax.Text = "200"
+        mGraph.btnGrRight.PerformClick()
+        Assert.Equal({"1", "700"}, {mGraph.txtXMin.Text, mGraph.txtXMax.Text})
+        SetX("2001", "3000")
+        mGraph.txtXMin.Text = "2990"
+        mGraph.btnGrLeft.PerformClick()
+        Assert.Equal({"2490", "3000"}, {mGraph.txtXMin.Text, mGraph.txtXMax.Text})
+        mGraph.txtXMin.Text = "a"
+        Assert.Equal({"入力に誤りがあります"}, Answering(Sub() mGraph.btnGrLeft.PerformClick()))
+        Assert.Equal(300.0, mGraph.Chart1.ChartAreas(0).AxisX.Maximum, 6)
     End Sub
 
     <Fact>

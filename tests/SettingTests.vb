@@ -45,6 +45,20 @@ Public Class SettingTests
                                          .TotalLen = 20000, .pretrg = 100, .trgtype = 0, .trglevel = 0.2}, result)
     End Sub
 
+    <Fact>
+    Public Sub VoltageLeavesTheDisabledConversionRateUnread()
+        ' A rate cleared in G, then 電圧: the disabled box is not read, and the stored rate stays.
+        mDlg.optDDType1.Checked = True
+        mDlg.txtDcf.Text = ""
+        mDlg.optDDType0.Checked = True
+        mDlg.OK_Button.PerformClick()
+        Assert.Equal(DialogResult.OK, mDlg.DialogResult)
+        Dim result As CHSETTING
+        mDlg.GetChannelData(result)
+        Assert.Equal(0, CInt(result.unitflg))
+        Assert.Equal(1.0F, result.dcf)
+    End Sub
+
     ' Sets one box, presses OK and puts the box back; returns the messages shown.
     Private Function RefusedWith(ByVal box As TextBox, ByVal value As String) As List(Of String)
         Dim old As String = box.Text
