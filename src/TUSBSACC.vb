@@ -1,4 +1,4 @@
-Imports System.Runtime.InteropServices  'この行を追加
+Imports System.Runtime.InteropServices
 
 ''' <summary>
 ''' Entry points of TUSBSACC.DLL. All use Cdecl, with Byte, Short and Integer as 8, 16 and 32 bits;

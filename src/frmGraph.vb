@@ -540,7 +540,6 @@ Public Class frmGraph
         MyChart.SetAxisYRangeAuto()
     End Sub
 
-    '5.2
     Private Function CheckXRange(ByRef xmin As Integer, ByRef xmax As Integer) As Boolean
         Dim retB As Boolean = False
 
@@ -702,7 +701,7 @@ Public Class frmGraph
     End Sub
 
 
-    '5. 印刷関連
+    '印刷関連
     Public Sub OutPrinter()
 
         PrintSetting(PageSetupDialog1, PrintDocument1, PrintPreviewDialog1)
@@ -835,7 +834,6 @@ Public Class frmGraph
         grImage.Dispose()
 
     End Sub
-    'OK
     Public Sub SetPrintDatainfo()
 
         ' Copies label text, so DispSetting must have run first. Entries go in a fixed order:
