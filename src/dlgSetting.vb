@@ -137,7 +137,7 @@ Public Class dlgSetting
         txtClkM.Text = mSetting.ClockM.ToString
         cmbClkN.SelectedIndex = mSetting.ClockN
 
-        lblSmpclk.Text = GetSmpclockString(CalicSmpclock(mSetting.ClockM, mSetting.ClockN))
+        lblSmpclk.Text = GetSmpclockString(CalcSmpclock(mSetting.ClockM, mSetting.ClockN))
 
         mRBtnRange(mSetting.rangeflg).Checked = True
         mRBtnHPFilter(mSetting.hpfflg).Checked = True
@@ -206,7 +206,7 @@ Public Class dlgSetting
             Nval = CShort(cmbClkN.Text)
             ' M is limited to 1 to 65536, as the label states.
             If Mval > 0 And Mval <= 65536 Then
-                slen = CalicSmpclock(Mval, Nval)
+                slen = CalcSmpclock(Mval, Nval)
                 If slen <= 100000 Then
                     stStr = GetSmpclockString(slen)
                     lblSmpclk.Text = stStr

@@ -49,7 +49,7 @@ Public Class frmGraph
         DeleteGraphFormList()
     End Sub
 
-    Private Sub dlgGraph_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmGraph_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' MyChart must hold Chart1 before InitChartData, which draws through it.
         MyChart.MyChartObject = Chart1
         ' The path is registered here and removed on closing; DeleteGraphFormList removes only the
@@ -446,7 +446,7 @@ Public Class frmGraph
         Else  'Gまたはm/ss
             lblSetdat1.Text = mSetting.dcf.ToString & GetUnitString(mSetting.unitflg)
         End If
-        lblSetdat2.Text = GetSmpclockString(CalicSmpclock(mSetting.ClockM, mSetting.ClockN))
+        lblSetdat2.Text = GetSmpclockString(CalcSmpclock(mSetting.ClockM, mSetting.ClockN))
         lblSetdat3.Text = GetStrRange(mSetting.rangeflg)
         lblSetdat4.Text = GetStrHPFilter(mSetting.hpfflg)
         lblSetdat5.Text = mSetting.TotalLen.ToString

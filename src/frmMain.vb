@@ -29,7 +29,7 @@ Public Class frmMain
             ' This is wired to Click, not CheckedChanged. Setting Checked from code (after a
             ' failed open, after SET, at load and at start) does not raise Click, so those updates
             ' never reopen or close a device.
-            AddHandler mchkCH(i).Click, AddressOf Me.mchkCH_CheckedChanged
+            AddHandler mchkCH(i).Click, AddressOf Me.mchkCH_Click
         Next
 
 
@@ -91,7 +91,7 @@ Public Class frmMain
         SaveSetting("UnitACC", keystring, "devflg", gCHSampling(chno).devflg)
     End Sub
 
-    Private Sub mchkCH_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mchkCH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Dim buf As String = DirectCast(sender, System.Windows.Forms.CheckBox).Name
         ' The channel index is parsed from the control name, so "CheckBox10" gives 10. Renaming a
@@ -368,7 +368,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub DispResultBakccol(ByVal chno As Short, ByVal flg As Boolean)
+    Private Sub DispResultBackcol(ByVal chno As Short, ByVal flg As Boolean)
         If flg Then
             mlblCH(chno).BackColor = ColorTranslator.FromOle(&H80FF80)
         Else
@@ -383,7 +383,7 @@ Public Class frmMain
             If gCHSampling(i).mflg = True Then
                 Call mdlData.WriteCHFileClose(i)
                 Call StopCHSampling(i)    '停止コマンド出力
-                DispResultBakccol(i, True)
+                DispResultBackcol(i, True)
             End If
         Next
     End Sub
@@ -573,14 +573,6 @@ Public Class frmMain
         End Try
     End Sub
 
-    Private Sub DispBakccolSmpResult(ByVal chno As Short, ByVal flg As Boolean)
-        If flg Then
-            mlblCH(chno).BackColor = ColorTranslator.FromOle(&H80FF80)
-        Else
-            mlblCH(chno).BackColor = ColorTranslator.FromOle(&H8080FF)
-        End If
-    End Sub
-
 
     Private Sub Timer1_Tick(sender As Object, e As System.EventArgs) Handles Timer1.Tick
 
@@ -604,10 +596,10 @@ Public Class frmMain
                         ' (&H8080FF) marks any other stop. OLE colours are in BGR byte order.
                         If (iflg = 1) Then
                             '正常に終了
-                            DispBakccolSmpResult(chno, True)
+                            DispResultBackcol(chno, True)
                         Else
                             'デバイスエラー発生
-                            DispBakccolSmpResult(chno, False)
+                            DispResultBackcol(chno, False)
                         End If
                     End If
                 End If
@@ -639,7 +631,7 @@ Public Class frmMain
                     ' A channel that fails the trigger is stopped and marked red. The remaining
                     ' channels are still triggered.
                     err = StopCHSampling(chno)
-                    DispResultBakccol(chno, False)
+                    DispResultBackcol(chno, False)
                 Else
                     ' After one successful trigger the button is disabled, so a second press is
                     ' not possible during this run.
@@ -663,10 +655,10 @@ Public Class frmMain
     End Function
 
     Private Sub btnGraph_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGraph.Click
-        Dim cntraph As Integer = gGraphFormList.Count
+        Dim cntgraph As Integer = gGraphFormList.Count
         ' No more than 16 graph windows can be open. Names are compared exactly, so a different
         ' letter case counts as a different file.
-        If cntraph < 16 Then
+        If cntgraph < 16 Then
             With OpenFileDialog1
                 .FileName = ""
                 .Filter = "専用ファイル  (*.tu4)|*.tu4| All files (*.*)|*.*"
@@ -784,7 +776,7 @@ Public Class frmMain
                 Else
                     WriteLine(fnum, "データ変換率", CHSet.dcf & GetUnitString(CHSet.unitflg))
                 End If
-                WriteLine(fnum, "サンプリングクロック", GetSmpclockString(CalicSmpclock(CHSet.ClockM, CHSet.ClockN)))
+                WriteLine(fnum, "サンプリングクロック", GetSmpclockString(CalcSmpclock(CHSet.ClockM, CHSet.ClockN)))
                 WriteLine(fnum, "レンジ", GetStrRange(CHSet.rangeflg))
                 WriteLine(fnum, "ハイパスフィルタ", GetStrHPFilter(CHSet.hpfflg))
                 WriteLine(fnum, "全取込み長", CStr(CHSet.TotalLen))
@@ -861,7 +853,7 @@ Public Class frmMain
                     ' datrate 2000 bytes per second and blksize 2.
                     .fmtID = 1
                     .chnum = 1
-                    Dim dbuf As Integer = CalicSmpclock(CHSet.ClockM, CHSet.ClockN)
+                    Dim dbuf As Integer = CalcSmpclock(CHSet.ClockM, CHSet.ClockN)
                     .smprate = dbuf
                     .datrate = dbuf * 2
                     .blksize = 2

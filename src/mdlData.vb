@@ -122,13 +122,13 @@ Module mdlData
     End Function
 
     '----------------------------------------------
-    ' 名称：CalicSmpclock
+    ' 名称：CalcSmpclock
     ' 機能：サンプリングクロック算出
     ' 引数： m: (I) 分周値
     '        n: (I) 1/10値
     ' 戻値：サンプリングレート
     '----------------------------------------------
-    Public Function CalicSmpclock(ByVal m As Integer, ByVal n As Short) As Double
+    Public Function CalcSmpclock(ByVal m As Integer, ByVal n As Short) As Double
         Dim temp As Double
         ' For example, m = 48 and n = 2 give 48000000 / 4800 = 10000 samples per second. The
         ' division is done in Double, so m = 0 yields Infinity rather than an exception.
