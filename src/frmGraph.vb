@@ -358,7 +358,7 @@ Public Class frmGraph
         Dim i As Integer
         Dim rdatV As Single
         Dim rsd As Short
-        Dim strbuf(4) As String
+        Dim strbuf(FILEMEMOMAX - 1) As String
 
         ' A failure while opening or reading the header is swallowed, and the count of samples
         ' read so far is returned.
@@ -388,7 +388,7 @@ Public Class frmGraph
                 mSmpdateStr = br.ReadString 'データサンプリング実行年月日時分
 
                 ' These five strings are read only to reach the sample data.
-                For i = 0 To 4
+                For i = 0 To FILEMEMOMAX - 1
                     strbuf(i) = br.ReadString
                 Next
 

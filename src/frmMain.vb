@@ -8,7 +8,7 @@ Public Class frmMain
 
     Private Sub SetFormCtrlArray()
 
-        ReDim mchkCH(15)
+        ReDim mchkCH(CHMAX - 1)
         mchkCH(0) = CheckBox0
         mchkCH(1) = CheckBox1
         mchkCH(2) = CheckBox2
@@ -33,7 +33,7 @@ Public Class frmMain
         Next
 
 
-        ReDim mBtnSet(15)
+        ReDim mBtnSet(CHMAX - 1)
         mBtnSet(0) = btnSet0
         mBtnSet(1) = btnSet1
         mBtnSet(2) = btnSet2
@@ -54,7 +54,7 @@ Public Class frmMain
             AddHandler mBtnSet(i).Click, AddressOf Me.mBtnSet_Click
         Next
 
-        ReDim mlblCH(15)
+        ReDim mlblCH(CHMAX - 1)
         mlblCH(0) = lblCH0
         mlblCH(1) = lblCH1
         mlblCH(2) = lblCH2
@@ -98,7 +98,7 @@ Public Class frmMain
         ' box breaks this, and a non-numeric suffix throws on the conversion to Byte.
         Dim i As Byte = buf.Replace("CheckBox", "")
 
-        If i >= 0 And i < 16 Then
+        If i >= 0 And i < CHMAX Then
             If mchkCH(i).Checked Then
                 Dim err As Short
                 err = DeviceOpen(i)
@@ -123,7 +123,7 @@ Public Class frmMain
         ' their numeric suffix.
         Dim i As Byte = DirectCast(sender, System.Windows.Forms.Button).Name.Replace("btnSet", "")
 
-        If i >= 0 And i < 16 Then
+        If i >= 0 And i < CHMAX Then
             Dim dlg As New dlgSetting
             dlg.SetChannelData(i, gCHSampling(i).setting)
 
@@ -156,7 +156,7 @@ Public Class frmMain
 
     Private Function IsOpenDevice() As Boolean
         Dim flg As Boolean = False
-        For ch As Short = 0 To 15
+        For ch As Short = 0 To CHMAX - 1
             If gCHSampling(ch).devflg Then
                 flg = True
                 Exit For
@@ -166,7 +166,7 @@ Public Class frmMain
     End Function
 
     Private Sub EnableChannelCheck(ByVal flg As Boolean)
-        For i As Byte = 0 To 15
+        For i As Byte = 0 To CHMAX - 1
             mchkCH(i).Enabled = flg
             mBtnSet(i).Enabled = flg
         Next
@@ -194,12 +194,12 @@ Public Class frmMain
     Private Function IsOverwrite(ByVal bfname As String) As Boolean
         Dim buf As Boolean = False
 
-        For i As Byte = 0 To 15
+        For i As Byte = 0 To CHMAX - 1
 
             If gCHSampling(i).devflg Then
                 ' Every open channel writes its own file: base name "run" with channel 3 becomes
                 ' "run_ID3.tu4".
-                Dim fname As String = bfname + "_ID" + i.ToString + ".tu4"
+                Dim fname As String = bfname + "_ID" + i.ToString + BINARYEXT
                 If System.IO.File.Exists(fname) Then
                     ' The user is asked once for each existing file. Answering Yes moves on to the
                     ' next file, so several prompts can appear. The first No ends the check.
@@ -261,7 +261,7 @@ Public Class frmMain
             err = Tusbs01acc_Sampling_Start(chno, _
                                          gCHSampling(chno).setting.trgtype, _
                                          DevTrglv, _
-                                         gCHSampling(chno).setting.pretrg, 1000000)
+                                         gCHSampling(chno).setting.pretrg, TOTALLENMAX)
         End If
 
         Return err
@@ -269,7 +269,7 @@ Public Class frmMain
 
     Private Function IsStartSamplingCH() As Boolean
         Dim flg As Boolean = False
-        For i As Short = 0 To 15
+        For i As Short = 0 To CHMAX - 1
             If gCHSampling(i).mflg Then
                 flg = True
                 Exit For
@@ -305,7 +305,7 @@ Public Class frmMain
                 'ファイル書込み
                 gMeasStartDate = Now   '測定開始日時
 
-                For i As Byte = 0 To 15
+                For i As Byte = 0 To CHMAX - 1
                     '使用可者の場合
                     If gCHSampling(i).devflg Then
 
@@ -353,7 +353,7 @@ Public Class frmMain
                     EnableButton(False)
                     lblDateTime.Text = gMeasStartDate.ToString("yyyy/MM/dd HH:mm:ss")
                     ' The 200 ms timer drives ReadSamplingData for every running channel.
-                    Timer1.Interval = 200
+                    Timer1.Interval = TMINTERVAL
                     Timer1.Enabled = True
                 Else
                     EnableButton(True)
@@ -379,7 +379,7 @@ Public Class frmMain
     Private Sub StopSampling()
         Timer1.Enabled = False
 
-        For i As Short = 0 To 15
+        For i As Short = 0 To CHMAX - 1
             If gCHSampling(i).mflg = True Then
                 Call mdlData.WriteCHFileClose(i)
                 Call StopCHSampling(i)    '停止コマンド出力
@@ -390,7 +390,7 @@ Public Class frmMain
 
 
     Private Function ReadSamplingData(ByVal chno As Short) As Short
-        Dim ReadMdata(100000) As Short
+        Dim ReadMdata(DATBUFMAX) As Short
         Dim err As Short
         Dim iRemain As Integer
         Dim eflg As Byte
@@ -481,7 +481,7 @@ Public Class frmMain
                 e.Cancel = True
             Else
                 'デバイスクローズ
-                For i As Short = 0 To 15
+                For i As Short = 0 To CHMAX - 1
                     Call DeviceClose(i)
                 Next
                 e.Cancel = False
@@ -500,7 +500,7 @@ Public Class frmMain
         Call ReadRegistrySetdata()
 
         '使用不可デバイス
-        For i As Integer = 0 To 15
+        For i As Integer = 0 To CHMAX - 1
             ' A channel that fails to reopen is cleared here, and that cleared flag is saved by
             ' UpdateChannelStatus.
             If gCHSampling(i).devflg Then
@@ -524,7 +524,7 @@ Public Class frmMain
 
     Private Sub ReadRegistrySetdata()
         Dim keystring As String
-        For i As Byte = 0 To 15
+        For i As Byte = 0 To CHMAX - 1
             keystring = "SettingId" & i
             ' GetSetting returns strings that are converted implicitly into the setting fields. A
             ' stored non-numeric value throws here during Load.
@@ -580,7 +580,7 @@ Public Class frmMain
         Dim err As Short
 
         If gSmpflg Then
-            For chno As Short = 0 To 15
+            For chno As Short = 0 To CHMAX - 1
                 If gCHSampling(chno).mflg Then
                     iflg = ReadSamplingData(chno)
                     ' The label shows the cumulative number of samples written to the file, not
@@ -623,7 +623,7 @@ Public Class frmMain
 
     Private Sub btnSoftTrg_Click(sender As System.Object, e As System.EventArgs) Handles btnSoftTrg.Click
         Dim err As Short = 0
-        For chno As Short = 0 To 15
+        For chno As Short = 0 To CHMAX - 1
             ' Only channels with trgtype 0 are sent the soft trigger.
             If gCHSampling(chno).mflg And gCHSampling(chno).setting.trgtype = 0 Then
                 err = Tusbs01acc_Sampling_Trigger(chno)
@@ -743,7 +743,7 @@ Public Class frmMain
         Dim CHSet As New CHSETTING
         Dim MData As New ArrayList
         Dim Ddate As String = ""
-        Dim memo(4) As String
+        Dim memo(FILEMEMOMAX - 1) As String
 
         oflg = ReadBinaryfile(fname1, CHSet, Ddate, memo, MData)
 
@@ -823,7 +823,7 @@ Public Class frmMain
         Dim CHSet As New CHSETTING
         Dim MData As New ArrayList
         Dim Ddate As String = ""
-        Dim memo(4) As String
+        Dim memo(FILEMEMOMAX - 1) As String
         Dim header As New WAVHEADER
 
         oflg = ReadBinaryfile(fname1, CHSet, Ddate, memo, MData)
