@@ -95,7 +95,6 @@ Public Class dlgSetting
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        Dim ketfg As Boolean = False
         If IsDcf() = True Then
             If CheckSetting() Then
                 ' 設定項目のチェックがOK
@@ -316,7 +315,6 @@ Public Class dlgSetting
                         If Nval >= 0 And Nval <= 10000000 Then
                             ' プレトリガ長範囲OK
                             If CheckTrgLevelValue() Then
-                                Dim IntVal As Single = CSng(txtTrglevel.Text)
                                 retBool = True
 
                             End If

@@ -106,7 +106,7 @@ Public Class frmGraph
 
     Private Sub SetChartData(ByVal minN As Integer, ByVal maxN As Integer, ByVal minV As Double, ByVal maxV As Double)
 
-        Dim i As Integer, dlen As Integer
+        Dim dlen As Integer
         Dim dartm, dgrtm As Double
         Dim tmstr As String = ""
 
@@ -288,7 +288,6 @@ Public Class frmGraph
 
     Private Sub GetDataMaxmin(ByRef minV As Double, ByRef maxV As Double, ByVal datbuf As ArrayList)
         Dim dbuf As New ArrayList
-        Dim scaleStr As String = ""
 
         dbuf = datbuf.Clone
         ' With an empty buffer minV and maxV keep the values passed in.
@@ -464,7 +463,6 @@ Public Class frmGraph
         Dim calV As Double
         Dim n As Byte
         Dim tmpV As Double
-        Dim stmp As String
         Dim posiF As Boolean = True
 
         If datV < 0 Then posiF = False
@@ -489,7 +487,7 @@ Public Class frmGraph
             Else
                 '書く桁数をもとめる
                 Dim m As Integer
-                Dim mn, im As Integer
+                Dim mn As Integer
 
                 tmpV = Floor(tmpV)
                 n = tmpV.ToString.Length
@@ -724,8 +722,6 @@ Public Class frmGraph
 
             If Not tStrip Is Nothing Then
 
-                '画像を取得
-                Dim image1 As Image = tStrip.Items.Item(0).Image
                 'ToolStripButtonを作成し、画像を設定して追加
                 Dim toolStripButton1 As ToolStripButton = New ToolStripButton
                 toolStripButton1.DisplayStyle = ToolStripItemDisplayStyle.Image
@@ -807,7 +803,6 @@ Public Class frmGraph
     End Function
 
     Public Function GetMultGrsize() As Single
-        Dim graphV As Single
         Dim graphH As Integer
         Dim mult As Single = 1.0
 

@@ -392,7 +392,6 @@ Public Class frmMain
     Private Function ReadSamplingData(ByVal chno As Short) As Short
         Dim ReadMdata(DATBUFMAX) As Short
         Dim err As Short
-        Dim iRemain As Integer
         Dim eflg As Byte
         Dim sta As Byte
         Dim buf As Integer

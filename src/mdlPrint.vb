@@ -4,8 +4,6 @@ Option Explicit On
 Imports System.Drawing.Printing
 Imports System.Drawing
 Imports System.Drawing.Drawing2D
-Imports System.Runtime.InteropServices
-Imports System.Drawing.Point
 
 ''' <summary>
 ''' All drawing is in millimetres on mGr. PrintSetting must set mPrPaperW and mPrPaperH, and
