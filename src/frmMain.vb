@@ -199,7 +199,7 @@ Public Class frmMain
             If gCHSampling(i).devflg Then
                 ' Every open channel writes its own file: base name "run" with channel 3 becomes
                 ' "run_ID3.tu4".
-                Dim fname As String = bfname + "_ID" + i.ToString + BINARYEXT
+                Dim fname As String = GetChannelFilename(bfname, i)
                 If System.IO.File.Exists(fname) Then
                     ' The user is asked once for each existing file. Answering Yes moves on to the
                     ' next file, so several prompts can appear. The first No ends the check.
